@@ -536,6 +536,17 @@ Public Class formPrincipal
     End Sub
 
     ''' <summary>
+    ''' The BIOS serial number (Win32_BIOS, SerialNumber) that ties renovacion.dat to this PC.
+    ''' </summary>
+    Function fGetBIOSserNo() As String
+        Dim oBuscador As New ManagementObjectSearcher("SELECT SerialNumber FROM Win32_BIOS")
+        For Each oBios As ManagementObject In oBuscador.Get()
+            Return oBios("SerialNumber").ToString
+        Next
+        Return ""
+    End Function
+
+    ''' <summary>
     ''' Builds the record for renovacion.dat. It is tied to this PC through the BIOS serial and
     ''' takes its module and expiry from the oLlave flags set by pLeerLlaveRockey.
     ''' </summary>
