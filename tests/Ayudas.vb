@@ -1,5 +1,5 @@
 Imports System.Text
-' Collection order: the key is one stand-in shared by the whole process, so no two tests run at once.
+' The key is one stand-in shared by the whole process, so the tests run one at a time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
