@@ -65,9 +65,9 @@ Module Ayudas
         Dim p3, p4 As UShort
         Dim paso As UShort = 1
         If buffer Is Nothing Then buffer = New Byte(1023) {}
-        rockey.Rockey(paso, handle, lp1, lp2, p3, p3, p3, p4, buffer)
+        rockey.Rockey(paso, handle, lp1, lp2, p1, p2, p3, p4, buffer)
         paso = 3
-        rockey.Rockey(paso, handle, lp1, lp2, p3, p3, p3, p4, buffer)
+        rockey.Rockey(paso, handle, lp1, lp2, p1, p2, p3, p4, buffer)
         Assert.Equal(0US, rockey.Rockey(comando, handle, lp1, lp2, p1, p2, p3, p4, buffer))
         Return p2
     End Function

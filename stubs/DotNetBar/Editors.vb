@@ -81,12 +81,12 @@ Namespace DevComponents.Editors.DateTimeAdv
         Public ReadOnly Property MonthCalendar As New MonthCalendarSettings
 
         Public Sub New()
+            CustomFormat = " "
             Vaciar(True)
         End Sub
 
         Private Sub Vaciar(vacio As Boolean)
             bVacio = vacio
-            CustomFormat = " "
             Format = If(vacio, DateTimePickerFormat.Custom, DateTimePickerFormat.Short)
         End Sub
 
