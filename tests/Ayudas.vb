@@ -32,7 +32,7 @@ Module Ayudas
     Function CopiaEnCarpetaNueva(programa As String) As String
         Dim carpeta = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
         IO.Directory.CreateDirectory(carpeta)
-        Dim copia = IO.Path.Combine(carpeta, "cronosxxi.exe")
+        Dim copia = IO.Path.Combine(carpeta, "programa.exe")
         IO.File.Copy(programa, copia)
         Return copia
     End Function

@@ -29,7 +29,7 @@ Public Class VentanaTests
     <Fact>
     Public Sub VerificarValidaLaVersionDelPrograma()
         Using f = AbrirVentana()
-            f.txtArchivo.Text = IO.Path.Combine(IO.Path.GetTempPath(), "no-existe", "cronosxxi.exe")
+            f.txtArchivo.Text = IO.Path.Combine(IO.Path.GetTempPath(), "no-existe", "programa.exe")
             f.btnLeer.PerformClick()
             Assert.Equal("No se encontro el archivo seleccionado. Verifique.", Lineas(f).Last)
 
