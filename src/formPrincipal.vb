@@ -647,8 +647,8 @@ Public Class formPrincipal
             Exit Sub
         End If
 
-        versionprg = System.Diagnostics.FileVersionInfo.GetVersionInfo(txtArchivo.Text).FileVersion.ToString
-        numbit = Mid(versionprg, 1, 1)
+        versionprg = System.Diagnostics.FileVersionInfo.GetVersionInfo(txtArchivo.Text).FileVersion
+        numbit = Int(Val(versionprg))
 
         Dim lvit As New ListViewItem
         If numbit >= 5 Then
@@ -1095,8 +1095,8 @@ Public Class formPrincipal
         lvResultados.Items.Clear()
         lvResultados.Items.Add("Validacion Cronos XXI")
 
-        versionprg = System.Diagnostics.FileVersionInfo.GetVersionInfo(txtArchivo.Text).FileVersion.ToString
-        numbit = Mid(versionprg, 1, 1)
+        versionprg = System.Diagnostics.FileVersionInfo.GetVersionInfo(txtArchivo.Text).FileVersion
+        numbit = Int(Val(versionprg))
 
         Dim lvit As New ListViewItem
         If numbit >= 5 Then

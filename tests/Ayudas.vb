@@ -8,7 +8,7 @@ Imports System.Text
 ''' </summary>
 Module Ayudas
 
-    ''' <summary>A program file whose FileVersion (5.1.0.0) Verificar takes as valid: this test assembly.</summary>
+    ''' <summary>A program file whose FileVersion (10.1.0.0) Verificar takes as valid: this test assembly.</summary>
     Public ReadOnly ProgramaValido As String = GetType(Ayudas).Assembly.Location
     ''' <summary>A program file whose FileVersion (1.0.0.0) Verificar refuses: the program itself.</summary>
     Public ReadOnly ProgramaViejo As String = GetType(formPrincipal).Assembly.Location

@@ -44,7 +44,7 @@ Public Class LlaveTests
             f.txtArchivo.Text = CopiaEnCarpetaNueva(ProgramaValido)
             Dim titulo = ConDialogo(Sub(aviso) aviso.Close(), Sub() ClickEnBarra(f, "btnGenerarDigital"))
             Assert.Equal("Validacion de llave fisica", titulo)
-            Assert.Contains("  >> Version Cronos XXI = 5.1.0.0 -> VALIDA", Lineas(f))
+            Assert.Contains("  >> Version Cronos XXI = 10.1.0.0 -> VALIDA", Lineas(f))
             Assert.Equal("LLAVE FISICA INVALIDA", Lineas(f).Last)
             Assert.False(IO.File.Exists(IO.Path.Combine(IO.Path.GetDirectoryName(f.txtArchivo.Text), "renovacion.dat")))
             Assert.Equal(0US, Flag(6))

@@ -35,11 +35,15 @@ Public Class VentanaTests
 
             f.txtArchivo.Text = ProgramaValido
             f.btnLeer.PerformClick()
-            Assert.Equal({"Validacion Cronos XXI", "  >> Version Cronos XXI = 5.1.0.0 -> VALIDA"}, Lineas(f))
+            Assert.Equal({"Validacion Cronos XXI", "  >> Version Cronos XXI = 10.1.0.0 -> VALIDA"}, Lineas(f))
 
             f.txtArchivo.Text = ProgramaViejo
             f.btnLeer.PerformClick()
             Assert.Equal("  >> Version Cronos XXI = 1.0.0.0 -> INVALIDA", Lineas(f).Last)
+
+            f.txtArchivo.Text = IO.Path.GetTempFileName()
+            f.btnLeer.PerformClick()
+            Assert.Equal("  >> Version Cronos XXI =  -> INVALIDA", Lineas(f).Last)
         End Using
     End Sub
 
