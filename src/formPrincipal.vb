@@ -548,9 +548,10 @@ Public Class formPrincipal
 
     ''' <summary>
     ''' Builds the record for renovacion.dat. It is tied to this PC through the BIOS serial and
-    ''' takes its module and expiry from the oLlave flags set by pLeerLlaveRockey.
+    ''' takes its module and expiry from the oLlave flags set by pLeerLlaveRockey. Returns whether the
+    ''' file was written.
     ''' </summary>
-    Sub pGenerarLlaveDigital()
+    Function pGenerarLlaveDigital() As Boolean
         lvResultados.Items.Add(" ")
         lvResultados.Items.Add("Generacion de licencia")
 
@@ -603,7 +604,7 @@ Public Class formPrincipal
             Dim sPath As String
             ' The file goes into the folder of the executable chosen in txtArchivo, not into this
             ' tool's own folder.
-            sPath = System.IO.Path.GetDirectoryName(txtArchivo.Text)
+            sPath = System.IO.Path.GetDirectoryName(System.IO.Path.GetFullPath(txtArchivo.Text))
             ' Binary mode does not truncate an existing file. The record is written from its first
             ' byte onward. File number 1 must be closed before any other FileOpen(1) in this form.
             FileOpen(1, sPath + "\renovacion.dat", OpenMode.Binary, OpenAccess.Write, OpenShare.LockWrite)
@@ -616,20 +617,21 @@ Public Class formPrincipal
             lvit.Text = "  >> Archivo: " + sPath + "\renovacion.dat"
             lvit.ForeColor = Color.Green
             lvResultados.Items.Add(lvit)
+            Return True
         Catch ex As Exception
             Dim lvit As New ListViewItem
             lvit.Text = "  >> Error: " + ex.Message
             lvit.ForeColor = Color.Red
             lvResultados.Items.Add(lvit)
         End Try
-
-    End Sub
+        Return False
+    End Function
 
     ''' <summary>
     ''' The order matters. First the version check, then the key is read to fill oLlave, then the
     ''' licence file is written from those flags, and only then is the key wiped. Wiping before the
     ''' read or the file write would leave nothing to migrate. An invalid key stops the run before
-    ''' anything is written.
+    ''' anything is written, and a file that can't be written leaves the key as it is.
     ''' </summary>
     Private Sub ButtonItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGenerarDigital.Click
         lvResultados.Items.Clear()
@@ -672,9 +674,10 @@ Public Class formPrincipal
                                 MessageBoxIcon.Exclamation)
                 Exit Sub
             End If
-            pGenerarLlaveDigital()
-            lvResultados.Items.Add("")
-            pBlanquearLlaveFisica()
+            If pGenerarLlaveDigital() Then
+                lvResultados.Items.Add("")
+                pBlanquearLlaveFisica()
+            End If
         End If
     End Sub
 

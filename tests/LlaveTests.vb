@@ -103,6 +103,9 @@ Public Class LlaveTests
 
     <Fact>
     Public Sub GenerarLlaveDigitalEscribeRenovacionJuntoAlPrograma()
+        ' A blank key sets no module, so the record and sProducto keep what an earlier test generated.
+        Globales.rllave = Nothing
+        Globales.sProducto = Nothing
         Using f = AbrirVentana()
             f.txtArchivo.Text = CopiaEnCarpetaNueva(ProgramaViejo)
             f.pLeerLlaveRockey()
@@ -120,6 +123,29 @@ Public Class LlaveTests
             Assert.Contains("  >> Serie: " & serie, Lineas(f))
             Assert.Contains("  >> Modulo: 0. Prod: ", Lineas(f))
             Assert.Contains("  >> Vencimieto: 99999999, Legajos: 0", Lineas(f))
+
+            Dim carpetaAnterior = Environment.CurrentDirectory
+            Environment.CurrentDirectory = IO.Path.GetDirectoryName(CopiaEnCarpetaNueva(ProgramaViejo))
+            Try
+                f.txtArchivo.Text = "programa.exe"
+                f.pGenerarLlaveDigital()
+                Assert.True(IO.File.Exists(IO.Path.Combine(Environment.CurrentDirectory, "renovacion.dat")))
+            Finally
+                Environment.CurrentDirectory = carpetaAnterior
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GenerarQueNoPuedeEscribirRenovacionNoBorraLaLlave()
+        Using f = AbrirVentana()
+            Grabar(f)
+            f.txtArchivo.Text = CopiaEnCarpetaNueva(ProgramaValido)
+            IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetDirectoryName(f.txtArchivo.Text), "renovacion.dat"))
+            ClickEnBarra(f, "btnGenerarDigital")
+            Assert.StartsWith("  >> Error: ", Lineas(f).Last)
+            Assert.Equal(1US, Flag(&HD))
+            Assert.Equal(0US, Flag(6))
         End Using
     End Sub
 
