@@ -330,7 +330,7 @@ Partial Class formPrincipal
         Me.iSistema.ButtonFreeText.Shortcut = DevComponents.DotNetBar.eShortcut.F2
         Me.iSistema.Enabled = False
         Me.iSistema.Location = New System.Drawing.Point(117, 27)
-        Me.iSistema.MaxValue = 100
+        Me.iSistema.MaxValue = 300
         Me.iSistema.MinValue = 1
         Me.iSistema.Name = "iSistema"
         Me.iSistema.ShowUpDown = True

@@ -142,8 +142,8 @@ Public Class formPrincipal
             chkVencimiento.Enabled = False
             chkVencimiento.Checked = False
             diVencimiento.Enabled = False
-            ' pGrabarLlave treats an empty Text as "no expiry", so clearing the text is what drops
-            ' the date.
+            ' With an empty Text, pGrabarLlave takes no date from this control; it writes whatever
+            ' oLlave.Vencimiento already holds.
             diVencimiento.Text = ""
         End If
     End Sub
@@ -514,6 +514,8 @@ Public Class formPrincipal
                     p1 = 4
                     result4ND = oLlaveXXI.Rockey(p1, handle, lp1, lp2, p2, p3, p4, p5, buffer)
                     lvResultados.Items.Add("Fin de grabacion: Se cierra edicion de llave Rocky4ND")
+                Else
+                    lvResultados.Items.Add(">> Fallo la operacion de apertura de llave")
                 End If
             Else
                 lvResultados.Items.Add(">> No se encontro ninguna llave CRONOS en ningun")
@@ -1057,6 +1059,8 @@ Public Class formPrincipal
                         Next
                     End If
 
+                    p1 = 4
+                    result4ND = oLlaveXXI.Rockey(p1, handle, lp1, lp2, p2, p3, p4, p5, buffer)
                 Else
                     lvResultados.Items.Add(" >> Fallo la operacion de apertura de llave")
                 End If

@@ -63,6 +63,9 @@ Public Class VentanaTests
             f.chkAccesos.Checked = True
             Assert.Equal(1, f.iAccesos.Value)
             Assert.Equal(5, f.iComunicacion.Value)
+
+            f.iAsistencia.Value = 100
+            Assert.Equal(102, f.iSistema.Value)
         End Using
     End Sub
 
