@@ -6,7 +6,7 @@ Imports System.Management
 ''' </summary>
 Public Class formPrincipal
 
-    Private Sub GroupBox1_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grpModulosCC.Enter
+    Private Sub grpModulosCC_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles grpModulosCC.Enter
 
     End Sub
 
@@ -635,12 +635,12 @@ Public Class formPrincipal
     ''' read or the file write would leave nothing to migrate. An invalid key stops the run before
     ''' anything is written, and a file that can't be written leaves the key as it is.
     ''' </summary>
-    Private Sub ButtonItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGenerarDigital.Click
+    Private Sub btnGenerarDigital_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGenerarDigital.Click
         lvResultados.Items.Clear()
         lvResultados.Items.Add("Validacion cronos xxi")
         Dim psVersion As String
         Dim bVersion As Boolean = False
-        Dim numbit As Integer
+        Dim iVersionMayor As Integer
         Dim versionprg As String
 
         If Not IO.File.Exists(txtArchivo.Text) Then
@@ -652,10 +652,10 @@ Public Class formPrincipal
         End If
 
         versionprg = System.Diagnostics.FileVersionInfo.GetVersionInfo(txtArchivo.Text).FileVersion
-        numbit = Int(Val(versionprg))
+        iVersionMayor = Int(Val(versionprg))
 
         Dim lvit As New ListViewItem
-        If numbit >= 5 Then
+        If iVersionMayor >= 5 Then
             lvit.Text = "  >> Version Cronos XXI = " & versionprg & " -> VALIDA"
             lvit.ForeColor = Color.Green
             lvResultados.Items.Add(lvit)
@@ -1082,7 +1082,7 @@ Public Class formPrincipal
     ''' Read-only check of the key. Nothing is written, and the results remain in oLlave for the
     ''' Generar and Grabar steps.
     ''' </summary>
-    Private Sub ButtonItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLeerLlave.Click
+    Private Sub btnLeerLlave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLeerLlave.Click
         lvResultados.Items.Clear()
         pLeerLlaveRockey()
     End Sub
@@ -1091,7 +1091,7 @@ Public Class formPrincipal
     Private Sub btnLeer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLeer.Click
         Dim psVersion As String
         Dim bVersion As Boolean = False
-        Dim numbit As Integer
+        Dim iVersionMayor As Integer
         Dim versionprg As String
 
         If Not IO.File.Exists(txtArchivo.Text) Then
@@ -1103,10 +1103,10 @@ Public Class formPrincipal
         lvResultados.Items.Add("Validacion Cronos XXI")
 
         versionprg = System.Diagnostics.FileVersionInfo.GetVersionInfo(txtArchivo.Text).FileVersion
-        numbit = Int(Val(versionprg))
+        iVersionMayor = Int(Val(versionprg))
 
         Dim lvit As New ListViewItem
-        If numbit >= 5 Then
+        If iVersionMayor >= 5 Then
             lvit.Text = "  >> Version Cronos XXI = " & versionprg & " -> VALIDA"
             lvit.ForeColor = Color.Green
             lvResultados.Items.Add(lvit)
