@@ -180,12 +180,9 @@ Public Class formPrincipal
         Dim p3 As UInt16 '/* valor de 16-bits  */ 
         Dim p4 As UInt16 '/* valor de 16-bits  */ 
         Dim p5 As UInt16 '/* valor de 16-bits  */ 
-        Dim p6 As UInt16 '/* valor de 16-bits  */ 
-        Dim p7 As UInt16 '/* valor de 16-bits  */ 
         Dim buffer(1024) As Byte '/* buffer de dato (entrada o salida) */ 
         Dim p_buffer(8) As Byte
 
-        Dim dwStatusCode As UInt32
         Dim i As Integer
         Dim bCambios As Boolean = False
 
@@ -236,7 +233,6 @@ Public Class formPrincipal
 
         lvResultados.Items.Add("Grabacion de: " + oLlave.Producto)
         Try
-            dwStatusCode = 0
             p1 = 1
             p2 = &H7110
             p3 = &HBE42
@@ -638,7 +634,6 @@ Public Class formPrincipal
     Private Sub btnGenerarDigital_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGenerarDigital.Click
         lvResultados.Items.Clear()
         lvResultados.Items.Add("Validacion cronos xxi")
-        Dim psVersion As String
         Dim bVersion As Boolean = False
         Dim iVersionMayor As Integer
         Dim versionprg As String
@@ -700,18 +695,13 @@ Public Class formPrincipal
         Dim p3 As UInt16 '/* valor de 16-bits  */ 
         Dim p4 As UInt16 '/* valor de 16-bits  */ 
         Dim p5 As UInt16 '/* valor de 16-bits  */ 
-        Dim p6 As UInt16 '/* valor de 16-bits  */ 
-        Dim p7 As UInt16 '/* valor de 16-bits  */ 
         Dim buffer(1024) As Byte '/* buffer de dato (entrada o salida) */ 
-        Dim p_buffer(8) As Byte
 
-        Dim dwStatusCode As UInt32
         Dim lvit As ListViewItem
         Dim bCambios As Boolean = False
 
 
         lvResultados.Items.Add("Blanquear llave fisica")
-        dwStatusCode = 0
         p1 = 1
         p2 = &H7110
         p3 = &HBE42
@@ -824,7 +814,6 @@ Public Class formPrincipal
         Dim oLlaveXXI As New Rockey4NDClass.Rockey4ND
         Dim result4ND As UShort
         Dim handle As UInt32 '/* llave suite */ 
-        Dim handle_1 As UInt32 '/* llave suite */ 
         Dim lp1 As UInt32 '/* resultado aleatorio de 32-bit  */ 
         Dim lp2 As UInt32 '/* resultado aleatorio de 32-bit  */ 
         Dim p1 As UInt16 '/* Comando a ser ejecutado (funcion a llamar) */ 
@@ -832,13 +821,8 @@ Public Class formPrincipal
         Dim p3 As UInt16 '/* valor de 16-bits  */ 
         Dim p4 As UInt16 '/* valor de 16-bits  */ 
         Dim p5 As UInt16 '/* valor de 16-bits  */ 
-        Dim p6 As UInt16 '/* valor de 16-bits  */ 
-        Dim p7 As UInt16 '/* valor de 16-bits  */ 
         Dim buffer(1024) As Byte '/* buffer de dato (entrada o salida) */ 
-        Dim p_buffer(8) As Byte
 
-        Dim dwStatusCode As UInt32
-        Dim blnMsg As Boolean
         Dim Message As String
         Dim k As Integer
 
@@ -1089,8 +1073,6 @@ Public Class formPrincipal
 
 
     Private Sub btnLeer_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLeer.Click
-        Dim psVersion As String
-        Dim bVersion As Boolean = False
         Dim iVersionMayor As Integer
         Dim versionprg As String
 
