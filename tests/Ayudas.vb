@@ -1,4 +1,3 @@
-Imports System.Text
 ' The key is one stand-in shared by the whole process, so the tests run one at a time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 

@@ -1,7 +1,6 @@
 ' Stand-in for DevComponents DotNetBar (namespace DevComponents.DotNetBar): the side bar with its
 ' groups and items, the button and the label the main window uses, built on Windows Forms controls.
 ' Style settings are kept as plain properties; no gradients, reflections or themes are painted.
-Imports System.ComponentModel
 
 Namespace DevComponents.DotNetBar
 

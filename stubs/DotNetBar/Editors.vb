@@ -1,7 +1,5 @@
 ' Stand-in for DevComponents DotNetBar (namespaces DevComponents.Editors and
 ' DevComponents.Editors.DateTimeAdv): the integer and date input boxes, on Windows Forms controls.
-Imports System.ComponentModel
-Imports DevComponents.DotNetBar
 
 Namespace DevComponents.Editors
 
